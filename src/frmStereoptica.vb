@@ -103,7 +103,7 @@ Public Class frmStereoptica
             With dlgBrowse
                 .AddExtension = True                            '(Append file extension name if not included in user's selected file name. +  Works with .Filter)
                 .Multiselect = False                            '(User can select more than 1 file to open)
-                .Filter = "Graphic files(*.bmp;*.gif;*.jpg;*.png)|(*.gif;*.jpg;*.png;*.bmp)|All files|*.*"
+                .Filter = "Graphic files(*.bmp;*.gif;*.jpg;*.png)|*.gif;*.jpg;*.png;*.bmp|All files|*.*"
             End With
             Dim Result As DialogResult = dlgBrowse.ShowDialog
 
@@ -183,7 +183,7 @@ Public Class frmStereoptica
                 chkBatch.Checked = False
                 MsgBox("Please open first left and right frames above.")
             Else
-                strCliArgs = """" + strProgramPath + "stereoptica.exe"" l=""" & lblLeftFPath.Text _
+                strCliArgs = """" + strProgramPath + "Stereoptica.exe"" l=""" & lblLeftFPath.Text _
                     & """ r=""" & lblRightFPath.Text _
                     & """ countf"
 
@@ -228,6 +228,73 @@ Public Class frmStereoptica
     End Sub
     Private Sub cmdPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPreview.Click
         Preview()
+    End Sub
+
+    ''' <summary>
+    ''' Renders the current pictures and options into the Preview folder and shows the result, or
+    ''' in batch mode the first of the rendered frames.
+    ''' </summary>
+    Private Sub Preview()
+        Dim blnCatch As Boolean
+        Try
+            If lblLeftFPath.Text = "" Or lblRightFPath.Text = "" Then
+                MsgBox("Please first open your pictures above to Preview.")
+            Else
+                ' Runs the renderer with Extra as the working directory, as chkBatch_Click does.
+                ChDir(strProgramPath)
+                strCliArgs = """" + strProgramPath + "Stereoptica.exe"" l=""" & lblLeftFPath.Text _
+                    & """ r=""" & lblRightFPath.Text _
+                    & """ o=""" & strOutFullFile _
+                    & """ f=" & cboOutputFormat.Text _
+                    & " t=" & IIf(optAnaglyph.Checked, "anaglyph", "stereogram") _
+                    & " gap=" & numGap.Value & " gapr=" & numGapRed.Value & " gapg=" & numGapGreen.Value & " gapb=" & numGapBlue.Value _
+                    & " noenhance=" & chkDisableEnhance.Checked & " mono=" & chkMono.Checked _
+                    & " red=" & numRedElement.Value & " adja=" & numAdjustmentA.Value & " adjb=" & numAdjustmentB.Value _
+                    & " trimin=" & numTrimInside.Value & " trimout=" & numTrimOutside.Value _
+                    & " c256=" & chkConvert256.Checked & " revhues=" & chkReverseHues.Checked _
+                    & " cyclehues=" & numCycleHues.Value & " chroma=" & numChroma.Value & " bright=" & numBrightness.Value
+                If chkBatch.Checked Then
+                    strCliArgs = strCliArgs & " frames=" & numFrames.Value
+                    ' Only this batch's frames may stay in the Preview folder for the frame buttons
+                    ' and Save.
+                    If Dir(strPreviewPath + "*" + strOutputName + "*") <> "" Then Kill(strPreviewPath + "*" + strOutputName + "*")
+                End If
+
+                wsh = CreateObject("WScript.Shell")
+                wsh.Run(strCliArgs, 0, 1)
+
+                If chkBatch.Checked Then
+                    ' First and last come from the same Dir walk that the frame buttons use.
+                    Dim strFirstFrame As String = ""
+                    strCheckFile = Dir(strPreviewPath, FileAttribute.Normal)
+                    While strCheckFile <> ""
+                        If InStr(strCheckFile, strOutputName) > 0 Then
+                            If strFirstFrame = "" Then strFirstFrame = strPreviewPath + strCheckFile
+                            lblLastFrame.Text = strPreviewPath + strCheckFile
+                        End If
+                        strCheckFile = Dir()
+                    End While
+                    lblFirstFrame.Text = strFirstFrame
+                    cmdFirst_Click(cmdFirst, EventArgs.Empty)
+                Else
+                    fs = New FileStream(strOutFullFile + "." + cboOutputFormat.Text, FileMode.Open, FileAccess.Read)
+                    picOutput.Image = Image.FromStream(fs)
+
+                    lblOutputHeight.Text = "Height = " & picOutput.Image.PhysicalDimension.Height
+                    lblOutputWidth.Text = "Width = " & picOutput.Image.PhysicalDimension.Width
+                    fs.Close()
+                End If
+                cmdSave.Enabled = True
+            End If
+        Catch omgptExcept As AccessViolationException
+            MsgBox(omgptExcept.StackTrace.ToString)
+            blnCatch = True
+        Catch omgptExcept As Exception
+            MsgBox(omgptExcept.StackTrace.ToString)
+            blnCatch = True
+        Finally
+            If blnCatch Then MsgBox("There is an error. Please contact the developer.")
+        End Try
     End Sub
     Private Sub lnkPelvizo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPelvizo.LinkClicked
         Call System.Diagnostics.Process.Start("http://www.stereo-tools.example")
