@@ -3,25 +3,12 @@
 <System.Runtime.InteropServices.ProgId("WScript.Shell")>
 Public Class WScriptShell
     ''' <summary>
-    ''' Starts the program at the head of the command line, quoted or not, with the rest as its
+    ''' Starts the quoted program at the head of the command line, with the rest as its
     ''' arguments in the current directory, and returns its exit code when waited for.
     ''' </summary>
     Public Function Run(ByVal command As String, Optional ByVal windowStyle As Integer = 1, Optional ByVal waitOnReturn As Boolean = False) As Integer
-        Dim strProgram As String
-        Dim strArgs As String
-        Dim intEnd As Integer
-        command = command.Trim()
-        If command.StartsWith("""") Then
-            intEnd = command.IndexOf(""""c, 1)
-            strProgram = command.Substring(1, intEnd - 1)
-        Else
-            intEnd = command.IndexOf(" "c)
-            If intEnd < 0 Then intEnd = command.Length
-            strProgram = command.Substring(0, intEnd)
-        End If
-        strArgs = command.Substring(Math.Min(intEnd + 1, command.Length)).Trim()
-
-        Dim psi As New ProcessStartInfo(strProgram.Replace("\", "/"), strArgs)
+        Dim intEnd As Integer = command.IndexOf(""""c, 1)
+        Dim psi As New ProcessStartInfo(command.Substring(1, intEnd - 1).Replace("\", "/"), command.Substring(intEnd + 1).Trim())
         psi.UseShellExecute = False
         psi.WorkingDirectory = Environment.CurrentDirectory
         psi.CreateNoWindow = (windowStyle = 0)

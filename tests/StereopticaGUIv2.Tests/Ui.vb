@@ -1,8 +1,6 @@
 ' Shared by the tests: a fresh working folder whose Extra/ holds the stand-in renderer, the form
 ' made there as the program makes it, small pictures, and answers to the modal windows (MsgBox, the
 ' open and save dialogs) that an action brings up, as a user would give them.
-Imports System.Reflection
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Module Ui
