@@ -89,6 +89,7 @@ Public Class frmStereoptica
 
     Private Sub cmdLeftRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLeft.Click, cmdRight.Click
         Dim blnCatch As Boolean
+        Dim imgOld As Image
 
         Dim dlgBrowse As New OpenFileDialog
         Try
@@ -119,17 +120,21 @@ Public Class frmStereoptica
                         ' The hidden path labels are the record of what is loaded, and other
                         ' handlers treat an empty text as no picture.
                         lblLeftFPath.Text = strPath
+                        imgOld = picLeft.Image
                         picLeft.Image = System.Drawing.Image.FromFile(strPath)
 
                         lblLHeight.Text = "Height = " & picLeft.Image.PhysicalDimension.Height
                         lblLWidth.Text = "Width = " & picLeft.Image.PhysicalDimension.Width
                     Else
                         lblRightFPath.Text = strPath
+                        imgOld = picRight.Image
                         picRight.Image = System.Drawing.Image.FromFile(strPath)
 
                         lblRHeight.Text = "Height = " & picRight.Image.PhysicalDimension.Height
                         lblRWidth.Text = "Width = " & picRight.Image.PhysicalDimension.Width
                     End If
+                    ' The replaced picture is released, so its file is no longer held.
+                    If imgOld IsNot Nothing Then imgOld.Dispose()
                 End If
             End If
         Catch omgptExcept As AccessViolationException
@@ -151,6 +156,7 @@ Public Class frmStereoptica
             ' the original left path.
             Dim strPath As String = lblLeftFPath.Text
             Dim strPath2 As String = lblRightFPath.Text
+            Dim imgLeft As Image = picLeft.Image, imgRight As Image = picRight.Image
 
             ' Each side is reloaded from its stored path, and an empty path clears the opposite
             ' side.
@@ -168,6 +174,9 @@ Public Class frmStereoptica
                 picLeft.Image = Nothing
                 lblLeftFPath.Text = ""
             End If
+            ' Both sides are reloaded, so the pictures shown before are released.
+            If imgLeft IsNot Nothing Then imgLeft.Dispose()
+            If imgRight IsNot Nothing Then imgRight.Dispose()
             If chkRealtime.Checked Then Preview()
         Catch ex As Exception
             MsgBox("There is an error. Try reloading the pictures or contact the developer")
@@ -194,8 +203,8 @@ Public Class frmStereoptica
                 Dim objStreamReader As StreamReader
                 Dim intFrames As Integer
                 objStreamReader = New StreamReader(strProgramPath & "\info.txt")
-                ' The first line must hold the frame count as a whole number.
-                intFrames = objStreamReader.ReadLine
+                ' The first line holds the frame count; an empty or other line counts as no frames.
+                intFrames = Val(objStreamReader.ReadLine)
                 objStreamReader.Close()
                 ' Fewer than two frames is not treated as a sequence.
                 If intFrames < 2 Then
@@ -439,7 +448,7 @@ Public Class frmStereoptica
         picOutput.Image = Image.FromStream(fs)
         cmdFirst.Enabled = False
         cmdPrevious.Enabled = False
-        cmdNext.Enabled = True
+        cmdNext.Enabled = strOutputFile <> lblLastFrame.Text
         cmdLast.Enabled = True
 
         lblOutputHeight.Text = "Height = " & picOutput.Image.PhysicalDimension.Height
@@ -518,7 +527,7 @@ Public Class frmStereoptica
         picOutput.Image = Image.FromStream(fs)
 
         cmdFirst.Enabled = True
-        cmdPrevious.Enabled = True
+        cmdPrevious.Enabled = strOutputFile <> lblFirstFrame.Text
         cmdNext.Enabled = False
         cmdLast.Enabled = False
 

@@ -183,6 +183,14 @@ Public Class WindowTests
             Assert.Equal({"No frames for Previewing found. Check Help for frame naming convention."}, Answer(Sub() UserClick(Chk(frm, "chkBatch"))))
             Assert.False(Chk(frm, "chkBatch").Checked)
         End Using
+        Using frm As frmStereoptica = Opened()
+            ' A renderer that fails leaves an info file whose first line is empty.
+            Dim strRenderer As String = Path.Combine(Work, "Extra", "Stereoptica.exe")
+            File.WriteAllText(strRenderer, "#!/bin/sh" & vbLf & "echo > info.txt" & vbLf)
+            Diagnostics.Process.Start("chmod", "+x " & strRenderer).WaitForExit()
+            Assert.Equal({"No frames for Previewing found. Check Help for frame naming convention."}, Answer(Sub() UserClick(Chk(frm, "chkBatch"))))
+            Assert.False(Chk(frm, "chkBatch").Checked)
+        End Using
         Using frm As frmStereoptica = NewForm()
             Assert.Equal({"Please open first left and right frames above."}, Answer(Sub() UserClick(Chk(frm, "chkBatch"))))
             Assert.False(Chk(frm, "chkBatch").Checked)
@@ -216,6 +224,13 @@ Public Class WindowTests
             Press(frm, "cmdLast")
             Assert.Equal(shown(2), Reds())
             Assert.Equal({True, True, False, False}, Enabled())
+
+            ' One frame rendered: no step leads past it.
+            UserSetValue(Num(frm, "numFrames"), 1)
+            Press(frm, "cmdPreview")
+            Assert.Equal({False, False, False, True}, Enabled())
+            Press(frm, "cmdLast")
+            Assert.Equal({True, False, False, False}, Enabled())
         End Using
     End Sub
 
