@@ -137,11 +137,11 @@ Public Class frmStereoptica
                     If imgOld IsNot Nothing Then imgOld.Dispose()
                 End If
             End If
-        Catch omgptExcept As AccessViolationException
-            MsgBox(omgptExcept.StackTrace.ToString)
+        Catch ex As AccessViolationException
+            MsgBox(ex.StackTrace.ToString)
             blnCatch = True
-        Catch omgptExcept As Exception
-            MsgBox(omgptExcept.StackTrace.ToString)
+        Catch ex As Exception
+            MsgBox(ex.StackTrace.ToString)
             blnCatch = True
         Finally
             ' Shown after the stack trace for either exception type.
@@ -295,11 +295,11 @@ Public Class frmStereoptica
                 End If
                 cmdSave.Enabled = True
             End If
-        Catch omgptExcept As AccessViolationException
-            MsgBox(omgptExcept.StackTrace.ToString)
+        Catch ex As AccessViolationException
+            MsgBox(ex.StackTrace.ToString)
             blnCatch = True
-        Catch omgptExcept As Exception
-            MsgBox(omgptExcept.StackTrace.ToString)
+        Catch ex As Exception
+            MsgBox(ex.StackTrace.ToString)
             blnCatch = True
         Finally
             If blnCatch Then MsgBox("There is an error. Please contact the developer.")
@@ -395,11 +395,11 @@ Public Class frmStereoptica
                     End If
                 End With
             End If
-        Catch omgptExcept As AccessViolationException
-            MsgBox(omgptExcept.StackTrace.ToString)
+        Catch ex As AccessViolationException
+            MsgBox(ex.StackTrace.ToString)
             blnCatch = True
-        Catch omgptExcept As Exception
-            MsgBox(omgptExcept.StackTrace.ToString)
+        Catch ex As Exception
+            MsgBox(ex.StackTrace.ToString)
             blnCatch = True
         Finally
             If blnCatch Then MsgBox("There is an unexpected error. Please contact the developer with the details.")
