@@ -154,22 +154,22 @@ Public Class frmStereoptica
         Try
             ' Both paths are read before either side changes, so the second assignment still sees
             ' the original left path.
-            Dim strPath As String = lblLeftFPath.Text
-            Dim strPath2 As String = lblRightFPath.Text
+            Dim strLeftPath As String = lblLeftFPath.Text
+            Dim strRightPath As String = lblRightFPath.Text
             Dim imgLeft As Image = picLeft.Image, imgRight As Image = picRight.Image
 
             ' Each side is reloaded from its stored path, and an empty path clears the opposite
             ' side.
-            If strPath <> "" Then
-                picRight.Image = System.Drawing.Image.FromFile(strPath)
-                lblRightFPath.Text = strPath
+            If strLeftPath <> "" Then
+                picRight.Image = System.Drawing.Image.FromFile(strLeftPath)
+                lblRightFPath.Text = strLeftPath
             Else
                 picRight.Image = Nothing
                 lblRightFPath.Text = ""
             End If
-            If strPath2 <> "" Then
-                picLeft.Image = System.Drawing.Image.FromFile(strPath2)
-                lblLeftFPath.Text = strPath2
+            If strRightPath <> "" Then
+                picLeft.Image = System.Drawing.Image.FromFile(strRightPath)
+                lblLeftFPath.Text = strRightPath
             Else
                 picLeft.Image = Nothing
                 lblLeftFPath.Text = ""
@@ -460,7 +460,7 @@ Public Class frmStereoptica
 
     Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
         Dim strCurrentFrame As String
-        Dim strNextFrame As String
+        Dim strPreviousFrame As String
 
         strCurrentFrame = Dir(strPreviewPath, FileAttribute.Normal)         'No tic ()
         ' Walks the folder listing up to the current frame, remembering the last matching name
@@ -468,11 +468,11 @@ Public Class frmStereoptica
         ' call.
         Do While strPreviewPath & strCurrentFrame <> lblCurrentFrame.Text
             If InStr(strCurrentFrame, strOutputName) > 0 Then
-                strNextFrame = strPreviewPath + strCurrentFrame      'Start with first as previous would be less than it
+                strPreviousFrame = strPreviewPath + strCurrentFrame      'Start with first as previous would be less than it
             End If
             strCurrentFrame = Dir()
         Loop
-        lblCurrentFrame.Text = strNextFrame
+        lblCurrentFrame.Text = strPreviousFrame
 
         fs = New FileStream(lblCurrentFrame.Text, FileMode.Open, FileAccess.Read)
         picOutput.Image = Image.FromStream(fs)
