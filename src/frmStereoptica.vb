@@ -84,7 +84,7 @@ Public Class frmStereoptica
     End Sub
 
     Private Sub Chk_control_click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkReverseHues.Click, chkMono.Click, chkDisableEnhance.Click, chkDisableEnhance.Click
-        If chkRealtime.Checked And chkRealtime.Checked Then Preview()
+        If chkRealtime.Checked Then Preview()
     End Sub
 
     Private Sub cmdLeftRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLeft.Click, cmdRight.Click
